@@ -1,0 +1,58 @@
+Public Class ConnectTests
+
+    Private Shared Function PortOpen() As Boolean
+        Dim rs As RS_232C = CType(GetType(Form_Main).GetField("rs", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Main), RS_232C)
+        Return rs.IsOpen
+    End Function
+
+    Private Shared Sub AssertConnected(ByVal connected As Boolean)
+        Assert.Equal(connected, PortOpen())
+        Assert.Equal(connected, Main.Btn_rs232c_close.Enabled)
+        Assert.Equal(connected, Main.Gbx_Backup.Enabled)
+        Assert.Equal(Not connected, Main.Btn_rs232c_open.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub ConnectIdentifiesTheInstrumentAndSetsItUp()
+        RunUi(
+            Sub()
+                Using instrument As New InstrumentStandIn(), dialogs As New Dialogs()
+                    ShowMain()
+                    Main.Btn_rs232c_open.PerformClick()
+                    AssertConnected(True)
+                    Assert.Equal(1.1, Variable.version)
+                    Assert.Equal({"*IDN?", "*IDN?", ":HEADER ON", "*CLS", "*ESR?"}, instrument.Received)
+                    Assert.Empty(dialogs.Messages)
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DisconnectClosesThePortAndConnectWorksAgain()
+        RunUi(
+            Sub()
+                Using instrument As New InstrumentStandIn()
+                    ShowMain()
+                    Main.Btn_rs232c_open.PerformClick()
+                    Main.Btn_rs232c_close.PerformClick()
+                    AssertConnected(False)
+                    Main.Btn_rs232c_open.PerformClick()
+                    AssertConnected(True)
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WrongModelIsRefusedAndThePortClosed()
+        RunUi(
+            Sub()
+                Using instrument As New InstrumentStandIn("3155"), dialogs = New Dialogs().Answer(DialogResult.OK)
+                    ShowMain()
+                    Main.Btn_rs232c_open.PerformClick()
+                    Assert.Equal({"RS232C通信機能がついていないモデルです。"}, dialogs.Messages)
+                    AssertConnected(False)
+                End Using
+            End Sub)
+    End Sub
+
+End Class

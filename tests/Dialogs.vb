@@ -1,0 +1,54 @@
+''' <summary>
+''' Answers the modal windows a job opens, in order, from a WinForms timer on the UI thread: each
+''' step waits until the window on top is of its kind. The texts of message boxes are kept, and one
+''' that no step expects is closed, so that Messages shows it.
+''' </summary>
+Friend Class Dialogs
+    Implements IDisposable
+
+    Private ReadOnly steps As New Queue(Of Tuple(Of Func(Of Form, Boolean), Action(Of Form)))
+    Private WithEvents Ticker As New Timer With {.Interval = 50, .Enabled = True}
+    Friend ReadOnly Messages As New List(Of String)
+
+    Private Shared Function IsMessageBox(ByVal f As Form) As Boolean
+        Return f.GetType().Name = "MessageBoxForm"
+    End Function
+
+    ''' <summary>Answers the next message box with the given button.</summary>
+    Friend Function Answer(ByVal result As DialogResult) As Dialogs
+        steps.Enqueue(Tuple.Create(Of Func(Of Form, Boolean), Action(Of Form))(AddressOf IsMessageBox, Sub(f) Close(f, result)))
+        Return Me
+    End Function
+
+    ''' <summary>Acts on the next window of type T.</summary>
+    Friend Function [On](Of T As Form)(ByVal action As Action(Of T)) As Dialogs
+        steps.Enqueue(Tuple.Create(Of Func(Of Form, Boolean), Action(Of Form))(Function(f) TypeOf f Is T, Sub(f) action(CType(f, T))))
+        Return Me
+    End Function
+
+    Friend ReadOnly Property Pending As Integer
+        Get
+            Return steps.Count
+        End Get
+    End Property
+
+    Private Sub Close(ByVal box As Form, ByVal result As DialogResult)
+        Messages.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)))
+        box.DialogResult = result
+    End Sub
+
+    Private Sub Ticker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Ticker.Tick
+        Dim top As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Visible)
+        If top Is Nothing Then Return
+        If steps.Count > 0 AndAlso steps.Peek().Item1.Invoke(top) Then
+            steps.Dequeue().Item2.Invoke(top)
+        ElseIf steps.Count = 0 AndAlso IsMessageBox(top) AndAlso top.DialogResult = DialogResult.None Then
+            Close(top, DialogResult.Cancel)
+        End If
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ticker.Dispose()
+    End Sub
+
+End Class
