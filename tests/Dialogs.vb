@@ -9,6 +9,7 @@ Friend Class Dialogs
     Private ReadOnly steps As New Queue(Of Tuple(Of Func(Of Form, Boolean), Action(Of Form)))
     Private WithEvents Ticker As New Timer With {.Interval = 50, .Enabled = True}
     Friend ReadOnly Messages As New List(Of String)
+    Private failure As Exception
 
     Private Shared Function IsMessageBox(ByVal f As Form) As Boolean
         Return f.GetType().Name = "MessageBoxForm"
@@ -26,6 +27,21 @@ Friend Class Dialogs
         Return Me
     End Function
 
+    ''' <summary>
+    ''' Answers the next file dialog as a user does: types the name, where one is given, and presses
+    ''' Save or Open. Mono's file dialog is a window of its own behind the FileDialog component.
+    ''' </summary>
+    Friend Function File(ByVal dialog As Func(Of FileDialog), Optional ByVal name As String = Nothing) As Dialogs
+        steps.Enqueue(Tuple.Create(Of Func(Of Form, Boolean), Action(Of Form))(
+            Function(f) f.GetType().Name = "DialogForm",
+            Sub(f)
+                Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+                If name IsNot Nothing Then CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dialog()), ComboBox).Text = name
+                CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dialog()), Button).PerformClick()
+            End Sub))
+        Return Me
+    End Function
+
     Friend ReadOnly Property Pending As Integer
         Get
             Return steps.Count
@@ -37,11 +53,27 @@ Friend Class Dialogs
         box.DialogResult = result
     End Sub
 
+    Private Sub Run(ByVal action As Action(Of Form), ByVal top As Form)
+        Try
+            action(top)
+        Catch ex As Exception
+            ' A failed step ends every modal window, and Dispose reports it.
+            failure = ex
+            steps.Clear()
+            For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(w) w.Modal).ToList()
+                f.DialogResult = DialogResult.Cancel
+            Next
+        End Try
+    End Sub
+
     Private Sub Ticker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Ticker.Tick
         Dim top As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Visible)
         If top Is Nothing Then Return
         If steps.Count > 0 AndAlso steps.Peek().Item1.Invoke(top) Then
-            steps.Dequeue().Item2.Invoke(top)
+            ' Run from the message loop, not from the tick: Mono fires no tick while one is running,
+            ' and a step may open another modal window.
+            Dim action As Action(Of Form) = steps.Dequeue().Item2
+            top.BeginInvoke(New Action(Sub() Run(action, top)))
         ElseIf steps.Count = 0 AndAlso IsMessageBox(top) AndAlso top.DialogResult = DialogResult.None Then
             Close(top, DialogResult.Cancel)
         End If
@@ -49,6 +81,7 @@ Friend Class Dialogs
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Ticker.Dispose()
+        If failure IsNot Nothing Then Throw New Exception(failure.ToString(), failure)
     End Sub
 
 End Class

@@ -12,6 +12,18 @@ Friend Module Ui
         End Get
     End Property
 
+    Friend ReadOnly Property Forms As Global.ST5520SampleApplication.My.MyProject.MyForms
+        Get
+            Return Global.ST5520SampleApplication.My.MyProject.Forms
+        End Get
+    End Property
+
+    ''' <summary>Asks the instrument through the program's own connection.</summary>
+    Friend Function Query(ByVal text As String) As String
+        Main.SendQueryMsg(text)
+        Return Main.GetMsgBuf()
+    End Function
+
     Friend Sub RunUi(ByVal body As Action)
         Dim failure As Exception = Nothing
         Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "st5520-" & Guid.NewGuid().ToString("N"))
@@ -41,6 +53,12 @@ Friend Module Ui
     Friend Sub ShowMain()
         Main.Show()
         Application.DoEvents()
+    End Sub
+
+    ''' <summary>Shows the main form and connects it to the instrument stand-in.</summary>
+    Friend Sub Connect()
+        ShowMain()
+        Main.Btn_rs232c_open.PerformClick()
     End Sub
 
 End Module
