@@ -28,15 +28,17 @@ Friend Class Dialogs
     End Function
 
     ''' <summary>
-    ''' Answers the next file dialog as a user does: types the name, where one is given, and presses
-    ''' Save or Open. Mono's file dialog is a window of its own behind the FileDialog component.
+    ''' Answers the next file dialog as a user does: types the name (the proposed one where none is
+    ''' given) in the working folder, and presses Save or Open. Mono's file dialog is a window of its own behind the FileDialog component.
     ''' </summary>
     Friend Function File(ByVal dialog As Func(Of FileDialog), Optional ByVal name As String = Nothing) As Dialogs
         steps.Enqueue(Tuple.Create(Of Func(Of Form, Boolean), Action(Of Form))(
             Function(f) f.GetType().Name = "DialogForm",
             Sub(f)
                 Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
-                If name IsNot Nothing Then CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dialog()), ComboBox).Text = name
+                ' Mono's dialog opens in the folder used last, so the name is made full in the working folder.
+                Dim box As ComboBox = CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dialog()), ComboBox)
+                box.Text = IO.Path.GetFullPath(If(name, box.Text))
                 CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dialog()), Button).PerformClick()
             End Sub))
         Return Me
