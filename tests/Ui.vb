@@ -24,16 +24,20 @@ Friend Module Ui
         Return Main.GetMsgBuf()
     End Function
 
-    Friend Sub RunUi(ByVal body As Action)
+    ''' <summary>
+    ''' Runs body on a UI thread whose culture, the system's, is Japanese; language is the saved
+    ''' Language setting to start with (Nothing keeps the one saved last).
+    ''' </summary>
+    Friend Sub RunUi(ByVal body As Action, Optional ByVal language As String = "AUTO")
         Dim failure As Exception = Nothing
         Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "st5520-" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(folder)
         Environment.CurrentDirectory = folder
-        ' The program's start takes the system culture here; the tests run in Japanese.
-        Variable.defaultlang = "ja-JP"
+        If language IsNot Nothing Then Global.ST5520SampleApplication.My.Resources.Settings.Default.Language = language
         Dim thread As New Threading.Thread(
             Sub()
                 Try
+                    Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ja-JP")
                     body()
                 Catch ex As Exception
                     failure = ex
@@ -49,8 +53,10 @@ Friend Module Ui
         If failure IsNot Nothing Then Throw New Exception(failure.ToString(), failure)
     End Sub
 
-    ''' <summary>Shows the main form as the program's start does and lets its Load run.</summary>
+    ''' <summary>Starts as the program does: its Startup handler, then the main form and its Load.</summary>
     Friend Sub ShowMain()
+        GetType(ApplicationServices.WindowsFormsApplicationBase).GetMethod("OnStartup", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+            Invoke(Global.ST5520SampleApplication.My.MyProject.Application, {New ApplicationServices.StartupEventArgs(New ObjectModel.ReadOnlyCollection(Of String)({}))})
         Main.Show()
         Application.DoEvents()
     End Sub
