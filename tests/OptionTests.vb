@@ -54,6 +54,24 @@ Public Class OptionTests
         Next
     End Sub
 
+    ''' <summary>The start selects the saved speed, which saves the settings: the speed, and Language as "AUTO".</summary>
+    <Fact>
+    Public Sub StartSavesTheSpeedAndKeepsAutoSaved()
+        ' Mono keeps the saved settings in a user.config of a folder named after the test assembly.
+        Dim files As Func(Of String()) = Function() IO.Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "user.config", IO.SearchOption.AllDirectories).
+            Where(Function(f) f.Contains(GetType(OptionTests).Assembly.GetName().Name & "_")).ToArray()
+        Array.ForEach(files(), AddressOf IO.File.Delete)
+        Settings.Reload()
+        RunUi(
+            Sub()
+                IO.File.WriteAllText("COM3", "")
+                ShowMain()
+            End Sub, Nothing)
+        Assert.Contains("<setting name=""RS_speed"" serializeAs=""String"">", IO.File.ReadAllText(files().Single()))
+        Settings.Reload()
+        Assert.Equal("AUTO", Settings.Language)
+    End Sub
+
     <Fact>
     Public Sub VersionShowsTheAssemblyVersionIconAndLogo()
         RunUi(
