@@ -48,8 +48,9 @@ Friend Module Ui
                 End Try
             End Sub)
         thread.SetApartmentState(Threading.ApartmentState.STA)
+        thread.IsBackground = True
         thread.Start()
-        thread.Join()
+        If Not thread.Join(TimeSpan.FromMinutes(2)) Then Throw New TimeoutException("A window of the job was left open.")
         If failure IsNot Nothing Then Throw New Exception(failure.ToString(), failure)
     End Sub
 
