@@ -17,8 +17,7 @@ Public Class ConnectTests
         RunUi(
             Sub()
                 Using instrument As New InstrumentStandIn(), dialogs As New Dialogs()
-                    ShowMain()
-                    Main.Btn_rs232c_open.PerformClick()
+                    Connect()
                     AssertConnected(True)
                     Assert.Equal(1.1, Variable.version)
                     Assert.Equal({"*IDN?", "*IDN?", ":HEADER ON", "*CLS", "*ESR?"}, instrument.Received)
@@ -32,8 +31,7 @@ Public Class ConnectTests
         RunUi(
             Sub()
                 Using instrument As New InstrumentStandIn()
-                    ShowMain()
-                    Main.Btn_rs232c_open.PerformClick()
+                    Connect()
                     Main.Btn_rs232c_close.PerformClick()
                     AssertConnected(False)
                     Main.Btn_rs232c_open.PerformClick()
@@ -47,8 +45,7 @@ Public Class ConnectTests
         RunUi(
             Sub()
                 Using instrument As New InstrumentStandIn("3155"), dialogs = New Dialogs().Answer(DialogResult.OK)
-                    ShowMain()
-                    Main.Btn_rs232c_open.PerformClick()
+                    Connect()
                     Assert.Equal({"RS232C通信機能がついていないモデルです。"}, dialogs.Messages)
                     AssertConnected(False)
                 End Using

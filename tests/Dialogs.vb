@@ -10,6 +10,8 @@ Friend Class Dialogs
     Private WithEvents Ticker As New Timer With {.Interval = 50, .Enabled = True}
     Friend ReadOnly Messages As New List(Of String)
     Private failure As Exception
+    ' Mono's message box and file dialog keep what the steps read and press in private fields.
+    Private Const Hidden As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
 
     Private Shared Function IsMessageBox(ByVal f As Form) As Boolean
         Return f.GetType().Name = "MessageBoxForm"
@@ -29,17 +31,17 @@ Friend Class Dialogs
 
     ''' <summary>
     ''' Answers the next file dialog as a user does: types the name (the proposed one where none is
-    ''' given) in the working folder, and presses Save or Open. Mono's file dialog is a window of its own behind the FileDialog component.
+    ''' given) in the working folder, and presses Save or Open. Mono's file dialog is a window of
+    ''' its own behind the FileDialog component.
     ''' </summary>
     Friend Function File(ByVal dialog As Func(Of FileDialog), Optional ByVal name As String = Nothing) As Dialogs
         steps.Enqueue(Tuple.Create(Of Func(Of Form, Boolean), Action(Of Form))(
             Function(f) f.GetType().Name = "DialogForm",
             Sub(f)
-                Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
                 ' Mono's dialog opens in the folder used last, so the name is made full in the working folder.
-                Dim box As ComboBox = CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(dialog()), ComboBox)
+                Dim box As ComboBox = CType(GetType(FileDialog).GetField("fileNameComboBox", Hidden).GetValue(dialog()), ComboBox)
                 box.Text = IO.Path.GetFullPath(If(name, box.Text))
-                CType(GetType(FileDialog).GetField("openSaveButton", flags).GetValue(dialog()), Button).PerformClick()
+                CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(dialog()), Button).PerformClick()
             End Sub))
         Return Me
     End Function
@@ -51,7 +53,7 @@ Friend Class Dialogs
     End Property
 
     Private Sub Close(ByVal box As Form, ByVal result As DialogResult)
-        Messages.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)))
+        Messages.Add(CStr(box.GetType().GetField("msgbox_text", Hidden).GetValue(box)))
         box.DialogResult = result
     End Sub
 

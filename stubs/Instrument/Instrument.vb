@@ -19,7 +19,8 @@ Module Instrument
         If args.Length > 1 Then firmware = args(1)
         For Each item As String In {":VOLT=500", ":MOHM:RANG=AUTO", ":SPE=FAST", ":TIM=OFF", ":DEL=OFF", ":COMP:BEEP=OFF",
                                     "25=OFF", "50=OFF", "100=OFF", "250=OFF", "500=OFF", "1000=OFF"}
-            meas(item.Split("="c)(0)) = item.Split("="c)(1)
+            Dim pair() As String = item.Split("="c)
+            meas(pair(0)) = pair(1)
         Next
         others(":KEY:BEEP") = "ON"
         others(":PROB") = "OFF"
@@ -65,8 +66,9 @@ Module Instrument
                 esr = 0
                 Return value.ToString()
             Case ":HEAD", ":HEADER"
-                If arg.ToUpperInvariant() = "ON" Or arg.ToUpperInvariant() = "OFF" Then
-                    header = (arg.ToUpperInvariant() = "ON")
+                Dim state As String = arg.ToUpperInvariant()
+                If state = "ON" Or state = "OFF" Then
+                    header = (state = "ON")
                     Return Nothing
                 End If
             Case ":COMP"
