@@ -258,6 +258,8 @@ Public Class Form_Main
                     If InitCommand() Then
                         BtnStatus(True)
                         ret = True
+                    Else
+                        ret = False
                     End If
                 Else
                     '3154以外を接続している場合はエラー

@@ -10,6 +10,7 @@ Public Class ConnectTests
         Assert.Equal(connected, Main.Btn_rs232c_close.Enabled)
         Assert.Equal(connected, Main.Gbx_Backup.Enabled)
         Assert.Equal(Not connected, Main.Btn_rs232c_open.Enabled)
+        Assert.Equal(connected, GetType(Form_Main).GetField("isOpen", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Main))
     End Sub
 
     <Fact>
@@ -47,6 +48,18 @@ Public Class ConnectTests
                 Using instrument As New InstrumentStandIn("3155"), dialogs = New Dialogs().Answer(DialogResult.OK)
                     Connect()
                     Assert.Equal({"RS232C通信機能がついていないモデルです。"}, dialogs.Messages)
+                    AssertConnected(False)
+                End Using
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StatusErrorAfterClearingIsReportedAndThePortClosed()
+        RunUi(
+            Sub()
+                Using instrument As New InstrumentStandIn("3154", "1.10", "*CLS"), dialogs = New Dialogs().Answer(DialogResult.OK)
+                    Connect()
+                    Assert.Equal({"ESRの初期化に失敗しました。"}, dialogs.Messages)
                     AssertConnected(False)
                 End Using
             End Sub)

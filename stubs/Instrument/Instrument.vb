@@ -1,11 +1,12 @@
 ' Stand-in for the instrument, which can't be had here: answers the RS-232C commands the program
 ' sends, on its stdin/stdout (put on a pseudo-terminal linked as COM3 by socat). Lines end with
 ' CR LF both ways; every line received is also written to stderr.
-' Usage: mono Instrument.exe [model (3154)] [firmware (1.10)]
+' Usage: mono Instrument.exe [model (3154)] [firmware (1.10)] [commands it refuses, e.g. *CLS]
 Module Instrument
 
     Private model As String = "3154"
     Private firmware As String = "1.10"
+    Private refused As String() = {}
     ' Event status register; a command it does not know sets the command-error bit.
     Private esr As Integer
     Private header As Boolean
@@ -17,6 +18,7 @@ Module Instrument
     Sub Main(ByVal args() As String)
         If args.Length > 0 Then model = args(0)
         If args.Length > 1 Then firmware = args(1)
+        If args.Length > 2 Then refused = args.Skip(2).ToArray()
         For Each item As String In {":VOLT=500", ":MOHM:RANG=AUTO", ":SPE=FAST", ":TIM=OFF", ":DEL=OFF", ":COMP:BEEP=OFF",
                                     "25=OFF", "50=OFF", "100=OFF", "250=OFF", "500=OFF", "1000=OFF"}
             Dim pair() As String = item.Split("="c)
@@ -55,7 +57,7 @@ Module Instrument
         Dim panel As Integer
         Dim isPanel As Boolean = Integer.TryParse(arg, panel) AndAlso panel >= 1 AndAlso panel <= 10
 
-        Select Case head
+        Select Case If(refused.Contains(head), "", head)
             Case "*IDN?"
                 Return "BRILAVEL," & model & ",100000001,V" & firmware
             Case "*CLS"
