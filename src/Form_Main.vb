@@ -200,8 +200,7 @@ Public Class Form_Main
         Dim ret As Boolean = False
         Call SendMsg(":HEAD ON")
         Call SendQueryMsg("*ESR?")
-        ' Only the query is sent, so success depends on the instrument already holding the value
-        ' in command.
+        Call SendMsg(command)
         Call SendQueryMsg(query)
 
         '実行の確認
