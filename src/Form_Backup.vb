@@ -139,54 +139,57 @@ Public Class Form_Backup
         ' An existing file is overwritten, not appended to.
         fp = New IO.StreamWriter(filename, False, System.Text.Encoding.GetEncoding("shift_jis"))
 
-        '装置名
-        fp.Write("#")
-        ' The identity reply forms the first line, written as a comment line after "#".
-        WriteValues(m_Idn, fp)
+        Try
+            '装置名
+            fp.Write("#")
+            ' The identity reply forms the first line, written as a comment line after "#".
+            WriteValues(m_Idn, fp)
 
-        'PANEL
-        GetValues(m_Measset)
-        If Cbx_panel.Checked = True Then
-            For i As Integer = 1 To 10
-                Form_Main.SendQueryMsg(":SAVE? " & i.ToString("0"))
-                ' Only slots 1 to 10 whose :SAVE? reply is "1" are loaded and written.
-                If (Form_Main.GetMsgBuf = "1") Then
-                    Form_Main.SendMsg(":LOAD " & i.ToString("0"))
-                    ' The slot number is padded to two digits, e.g. "01".
-                    fp.Write("#[PANEL]" & i.ToString("00") & "----------------------------------------" + vbCrLf)
-                    GetValues(m_MeassetPanel)
-                    WriteValues(m_MeassetPanel, fp)
-                    ' This line follows the slot's settings, so replaying the file stores them
-                    ' back into slot i.
-                    fp.Write(":SAVE " & i.ToString("0") + vbCrLf)
-                End If
-            Next
+            'PANEL
+            GetValues(m_Measset)
+            If Cbx_panel.Checked = True Then
+                For i As Integer = 1 To 10
+                    Form_Main.SendQueryMsg(":SAVE? " & i.ToString("0"))
+                    ' Only slots 1 to 10 whose :SAVE? reply is "1" are loaded and written.
+                    If (Form_Main.GetMsgBuf = "1") Then
+                        Form_Main.SendMsg(":LOAD " & i.ToString("0"))
+                        ' The slot number is padded to two digits, e.g. "01".
+                        fp.Write("#[PANEL]" & i.ToString("00") & "----------------------------------------" + vbCrLf)
+                        GetValues(m_MeassetPanel)
+                        WriteValues(m_MeassetPanel, fp)
+                        ' This line follows the slot's settings, so replaying the file stores them
+                        ' back into slot i.
+                        fp.Write(":SAVE " & i.ToString("0") + vbCrLf)
+                    End If
+                Next
 
-        End If
-        ' Each :LOAD replaced the current settings, so they are sent back here.
-        SetValues(m_Measset)
+            End If
+            ' Each :LOAD replaced the current settings, so they are sent back here.
+            SetValues(m_Measset)
 
-        'MEAS
-        If Cbx_meas.Checked = True Then
-            fp.Write("#[MEAS]----------------------------------------" + vbCrLf)
-            WriteValues(m_Measset, fp)
-        End If
+            'MEAS
+            If Cbx_meas.Checked = True Then
+                fp.Write("#[MEAS]----------------------------------------" + vbCrLf)
+                WriteValues(m_Measset, fp)
+            End If
 
-        'SYS 
-        If Cbx_sys.Checked = True Then
-            fp.Write("#[SYS]----------------------------------------" + vbCrLf)
-            GetValues(m_Sysset)
-            WriteValues(m_Sysset, fp)
-        End If
+            'SYS 
+            If Cbx_sys.Checked = True Then
+                fp.Write("#[SYS]----------------------------------------" + vbCrLf)
+                GetValues(m_Sysset)
+                WriteValues(m_Sysset, fp)
+            End If
 
-        'IO
-        If Cbx_io.Checked = True Then
-            fp.Write("#[IO]----------------------------------------" + vbCrLf)
-            GetValues(m_Iosset)
-            WriteValues(m_Iosset, fp)
-        End If
+            'IO
+            If Cbx_io.Checked = True Then
+                fp.Write("#[IO]----------------------------------------" + vbCrLf)
+                GetValues(m_Iosset)
+                WriteValues(m_Iosset, fp)
+            End If
 
-        fp.Close()
+        Finally
+            fp.Close()
+        End Try
     End Sub
 
     Private Sub Cbx_meas_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cbx_meas.CheckedChanged
