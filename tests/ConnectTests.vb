@@ -1,16 +1,15 @@
 Public Class ConnectTests
 
-    Private Shared Function PortOpen() As Boolean
-        Dim rs As RS_232C = CType(GetType(Form_Main).GetField("rs", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Main), RS_232C)
-        Return rs.IsOpen
+    Private Shared Function MainField(ByVal name As String) As Object
+        Return GetType(Form_Main).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Main)
     End Function
 
     Private Shared Sub AssertConnected(ByVal connected As Boolean)
-        Assert.Equal(connected, PortOpen())
+        Assert.Equal(connected, CType(MainField("rs"), RS_232C).IsOpen)
         Assert.Equal(connected, Main.Btn_rs232c_close.Enabled)
         Assert.Equal(connected, Main.Gbx_Backup.Enabled)
         Assert.Equal(Not connected, Main.Btn_rs232c_open.Enabled)
-        Assert.Equal(connected, GetType(Form_Main).GetField("isOpen", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Main))
+        Assert.Equal(connected, MainField("isOpen"))
     End Sub
 
     <Fact>
