@@ -91,7 +91,7 @@ Public Class Form_Backup
         dic.Add(":IO:SIGN?", "")
 
         'ST5520NV用コマンド追加
-        If (version >= 1.1) Then
+        If (version >= NEW_CMD_VERSION) Then
             dic.Add(":VOLT:SIGN?", "")
             dic.Add(":AOUT:RANG?", "")
         End If
