@@ -31,7 +31,6 @@ Public Class Btn_file
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim strInput As String = ""
         '↓OpenFileDialog の例
 
         '拡張子を設定(*.xはxで終わるファイル)

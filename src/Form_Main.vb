@@ -330,8 +330,7 @@ Public Class Form_Main
     ''' <returns>True(成功) False(失敗)</returns>
     ''' <remarks></remarks>
     Private Function SerialClose() As Boolean
-        Dim ret As Boolean = rs.Close()
-        Return ret
+        Return rs.Close()
     End Function
 
     ''' <summary>
@@ -340,8 +339,7 @@ Public Class Form_Main
     ''' <param name="strMsg">送信するコマンド</param>
     ''' <remarks></remarks>
     Public Function SendMsg(ByVal strMsg As String)
-        Dim ret = rs.SendMsg(strMsg)
-        Return ret
+        Return rs.SendMsg(strMsg)
     End Function
 
     ''' <summary>
@@ -350,8 +348,7 @@ Public Class Form_Main
     ''' <param name="strMsg">送信する問い合わせコマンド</param>
     ''' <remarks></remarks>
     Public Function SendQueryMsg(ByVal strMsg As String)
-        Dim ret = rs.SendQueryMsg(strMsg)
-        Return ret
+        Return rs.SendQueryMsg(strMsg)
     End Function
 
     ''' <summary>

@@ -91,8 +91,6 @@ Public Class RS_232C
 
         Try
 
-            strMsg = strMsg
-
             ' ポート出力(末尾に<CR><LF>が付く)
             WriteLine(strMsg)
 
